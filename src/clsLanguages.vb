@@ -76,6 +76,7 @@ Public Class Inglese
 
     Public s54 As String
     Public s55 As String
+    Public s56 As String
     ''' <summary>
     ''' Each new instance sets its own strings here. s0 is declared but never assigned, so it stays
     ''' Nothing.
@@ -141,6 +142,7 @@ Public Class Inglese
         s53 = " jobs in queque on "
         s54 = "PaperSaver.NET: Close and restart application..."
         s55 = "Register"
+        s56 = "Invalid activation code"
     End Sub
 End Class
 ''' <summary>
@@ -218,6 +220,7 @@ Public Class Italiano
 
     Public s54 As String
     Public s55 As String
+    Public s56 As String
     ''' <summary>
     ''' Values follow Inglese.New field by field. Keep the leading and trailing spaces of s6, s7,
     ''' s43, s44, s47, s49, s50 and s53 so joined text stays spaced.
@@ -279,5 +282,6 @@ Public Class Italiano
         s53 = " documenti in sospeso su "
         s54 = "PaperSaver.NET: Chiudere e riavviare l'applicazione..."
         s55 = "Registra"
+        s56 = "Codice di attivazione non valido"
     End Sub
 End Class

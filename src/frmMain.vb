@@ -66,9 +66,18 @@ Public Class frmMain
                 End If
             End If
 
-            ' With an empty queue the pruning and the tray text below are skipped; Finally still
-            ' clears NonUscire.
-            If Stampante.Jobs.Count = 0 Then Exit Sub
+            'Aggiorno la traybar
+            nico.Text = "PaperSaver.NET" & vbCrLf & _
+                CStr(Stampante.Jobs.Count) & Lingua.s53 & vbCrLf & _
+                Stampante.DeviceName
+
+            ' With an empty queue no listed job is left, so both lists are emptied and the next
+            ' tick pauses the printer again; Finally still clears NonUscire.
+            If Stampante.Jobs.Count = 0 Then
+                DaStampare.Clear()
+                DaEliminare.Clear()
+                Exit Sub
+            End If
 
             Dim i As Integer
             Dim J As CPrinterJobInfo
@@ -158,11 +167,6 @@ Public Class frmMain
                     DaEliminare.Remove(CStr(IsDaEliminare_index))
                 End If
             Next
-
-            'Aggiorno la traybar
-            nico.Text = "PaperSaver.NET" & vbCrLf & _
-                CStr(Stampante.Jobs.Count) & Lingua.s53 & vbCrLf & _
-                Stampante.DeviceName
 
         Catch ex As Exception
             ' After the first error the timer is stopped, so neither pausing nor expiry runs until
@@ -410,13 +414,6 @@ Public Class frmMain
                 Lingua = New Inglese
         End Select
 
-        'Modalità minimizzata
-
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:=CStr(0))) = 1 Then
-            Me.WindowState = FormWindowState.Minimized
-            Me.ShowInTaskbar = False
-        End If
-
         'Carichiamo stringhe del form nella lingua impostata
         Call Traduci.TradAPP(Me)
 
@@ -440,6 +437,15 @@ Public Class frmMain
             Me.Width = CInt(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width"))
         Else
             Me.Width = Screen.PrimaryScreen.Bounds.Width - 20
+        End If
+
+        'Modalità minimizzata
+
+        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:=CStr(0))) = 1 Then
+            ' After the position and size, which Mono keeps only for a window not yet minimized;
+            ' ShowInTaskbar first, as it recreates the window and Mono waits to see that mapped.
+            Me.ShowInTaskbar = False
+            Me.WindowState = FormWindowState.Minimized
         End If
 
         'StartUp - Generazione Colonne
@@ -567,8 +573,13 @@ Public Class frmMain
     Private Sub mnuRiprstina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRiprstina.Click
         ' The list was not refreshed while hidden, so it is rebuilt before the form shows.
         PopolaListView()
-        Me.Visible = True
+        ' The form shows only once the window manager has restored it, so that frmMain_Resize
+        ' does not find it still minimized and hide it again.
         Me.WindowState = FormWindowState.Normal
+        Do While Me.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
+        Me.Visible = True
     End Sub
 
     Private Sub mnuStampaImmediatamente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStampaImmediatamente.Click
@@ -656,8 +667,11 @@ Public Class frmMain
         ' Same refresh as mnuRiprstina, for a double click on the tray icon.
         PopolaListView()
 
-        Me.Visible = True
         Me.WindowState = FormWindowState.Normal
+        Do While Me.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
+        Me.Visible = True
         Me.Show()
     End Sub
 
