@@ -11,7 +11,11 @@ if ! dpkg -s $PKG >/dev/null 2>&1; then
 fi
 
 # CUPS: file: devices allowed, cupsd started, one queue that prints into /dev/null.
-grep -q '^FileDevice Yes' /etc/cups/cups-files.conf || echo 'FileDevice Yes' >> /etc/cups/cups-files.conf
+if ! grep -q '^FileDevice Yes' /etc/cups/cups-files.conf; then
+    echo 'FileDevice Yes' >> /etc/cups/cups-files.conf
+    # A cupsd that the package started has not read it.
+    pkill -x cupsd && sleep 1 || true
+fi
 if ! lpstat -r 2>/dev/null | grep -q 'is running'; then
     /usr/sbin/cupsd
     for i in $(seq 50); do lpstat -r 2>/dev/null | grep -q 'is running' && break; sleep 0.2; done
