@@ -52,6 +52,15 @@ Module Supporto
     End Function
 
     ''' <summary>
+    ''' Sends one job for each title and waits until the main window lists them all.
+    ''' </summary>
+    Public Function Elencati(ByVal f As frmMain, ByVal ParamArray titoli() As String) As Integer()
+        Dim ids() As Integer = Array.ConvertAll(titoli, AddressOf Invia)
+        Attendi(Function() ids.All(Function(id) Riga(f, id) IsNot Nothing))
+        Return ids
+    End Function
+
+    ''' <summary>
     ''' The queue's jobs that are not finished, as CUPS reports them: ID and whether it is held.
     ''' </summary>
     Public Function LavoriInCoda() As Dictionary(Of Integer, Boolean)
