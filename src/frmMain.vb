@@ -664,14 +664,8 @@ Public Class frmMain
     End Sub
 
     Private Sub nico_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles nico.DoubleClick
-        ' Same refresh as mnuRiprstina, for a double click on the tray icon.
-        PopolaListView()
-
-        Me.WindowState = FormWindowState.Normal
-        Do While Me.WindowState = FormWindowState.Minimized
-            Application.DoEvents()
-        Loop
-        Me.Visible = True
+        ' Same refresh and restore as mnuRiprstina, for a double click on the tray icon.
+        mnuRiprstina_Click(sender, e)
         Me.Show()
     End Sub
 

@@ -34,19 +34,14 @@ Public Class frmRegistratore
         End If
         SaveSetting("PaperSaver.NET", "Config", "Type", "Registered")
         SaveSetting("PaperSaver.NET", "Config", "Owner", Me.txtProprietario.Text.Trim)
-        SaveSetting("PaperSaver.NET", "Config", "RegKey", Me.txtCodice.Text.Replace("-", "").Replace(" ", "").ToUpperInvariant)
+        SaveSetting("PaperSaver.NET", "Config", "RegKey", Keys.Compatta(Me.txtCodice.Text))
         Me.Close()
     End Sub
 
     Private Sub frmRegistratore_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         If MainAperto = True Then
-            ' As mnuRiprstina_Click, then the captions again so the header follows the new state.
-            fMain.PopolaListView()
-            fMain.WindowState = FormWindowState.Normal
-            Do While fMain.WindowState = FormWindowState.Minimized
-                Application.DoEvents()
-            Loop
-            fMain.Visible = True
+            ' As the tray's Show, then the captions again so the header follows the new state.
+            fMain.mnuRiprstina.PerformClick()
             Traduci.TradAPP(fMain)
         End If
     End Sub
