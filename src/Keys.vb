@@ -54,8 +54,15 @@ Module Keys
         Using hmac As New HMACSHA256(SegretoLicenza)
             Dim hash As Byte() = hmac.ComputeHash(Encoding.UTF8.GetBytes(Proprietario.Trim.ToUpperInvariant))
             Dim atteso As String = BitConverter.ToString(hash, 0, 16).Replace("-", "")
-            Return Codice.Replace("-", "").Replace(" ", "").ToUpperInvariant = atteso
+            Return Compatta(Codice) = atteso
         End Using
+    End Function
+
+    ''' <summary>
+    ''' The code as it is checked and saved: no dashes or spaces, upper case.
+    ''' </summary>
+    Public Function Compatta(ByVal Codice As String) As String
+        Return Codice.Replace("-", "").Replace(" ", "").ToUpperInvariant
     End Function
 
     ''' <summary>
