@@ -81,21 +81,23 @@ Namespace PrnCommand
     Public Class CPrinterJobs
         Implements IEnumerable(Of CPrinterJobInfo)
 
-        Private ReadOnly _jobs As New List(Of CPrinterJobInfo)
+        ' Read from CUPS on first use, so that a control call alone sends no Get-Jobs.
+        Private ReadOnly _printerUri As String
+        Private _jobs As List(Of CPrinterJobInfo)
 
         ''' <summary>The jobs of all queues.</summary>
         Public Sub New()
-            Load("ipp://localhost/")
+            _printerUri = "ipp://localhost/"
         End Sub
 
         ''' <summary>The jobs of one queue; none when the name is empty.</summary>
         Public Sub New(ByVal printerName As String)
-            If Not String.IsNullOrEmpty(printerName) Then Load("ipp://localhost/printers/" & printerName)
+            If Not String.IsNullOrEmpty(printerName) Then _printerUri = "ipp://localhost/printers/" & printerName
         End Sub
 
         Public ReadOnly Property Count As Integer
             Get
-                Return _jobs.Count
+                Return Elenco().Count
             End Get
         End Property
 
@@ -115,11 +117,11 @@ Namespace PrnCommand
         End Sub
 
         Public Function GetEnumerator() As IEnumerator(Of CPrinterJobInfo) Implements IEnumerable(Of CPrinterJobInfo).GetEnumerator
-            Return _jobs.GetEnumerator()
+            Return Elenco().GetEnumerator()
         End Function
 
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _jobs.GetEnumerator()
+            Return GetEnumerator()
         End Function
 
         Private Shared Sub Control(ByVal op As Integer, ByVal id As Integer)
@@ -132,8 +134,14 @@ Namespace PrnCommand
             End Try
         End Sub
 
-        Private Sub Load(ByVal printerUri As String)
-            Dim request = Cups.NewRequest(Cups.GetJobs, "printer-uri", printerUri)
+        Private Function Elenco() As List(Of CPrinterJobInfo)
+            If _jobs IsNot Nothing Then Return _jobs
+            Dim lista As New List(Of CPrinterJobInfo)
+            If _printerUri Is Nothing Then
+                _jobs = lista
+                Return _jobs
+            End If
+            Dim request = Cups.NewRequest(Cups.GetJobs, "printer-uri", _printerUri)
             Cups.ippAddString(request, Cups.TagOperation, Cups.TagKeyword, "which-jobs", Nothing, "not-completed")
             Cups.ippAddString(request, Cups.TagOperation, Cups.TagKeyword, "requested-attributes", Nothing, "all")
             ' Position counts within each job's own queue, in the order CUPS returns the jobs.
@@ -145,9 +153,11 @@ Namespace PrnCommand
                 positions.TryGetValue(queue, position)
                 position += 1
                 positions(queue) = position
-                _jobs.Add(New CPrinterJobInfo(job, position))
+                lista.Add(New CPrinterJobInfo(job, position))
             Next
-        End Sub
+            _jobs = lista
+            Return _jobs
+        End Function
     End Class
 
     ''' <summary>One job as CUPS reports it; fields CUPS has nothing like are 0 or "".</summary>
