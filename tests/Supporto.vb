@@ -35,7 +35,6 @@ Module Supporto
         Dim psi As New ProcessStartInfo(nome, argomenti)
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
-        psi.RedirectStandardError = True
         Using p As Process = Process.Start(psi)
             Dim testo As String = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
