@@ -37,8 +37,9 @@ Public Class frmMain
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        ' Load sets this back to False when RunMinimized is 1.
-        Me.ShowInTaskbar = True
+        ' False when RunMinimized is 1, set before the window exists: under Mono a change once it
+        ' exists recreates the window and raises Load again.
+        Me.ShowInTaskbar = CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:=CStr(0))) <> 1
     End Sub
 
 #Region "Gestione Stampa"
@@ -442,9 +443,7 @@ Public Class frmMain
         'Modalità minimizzata
 
         If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:=CStr(0))) = 1 Then
-            ' After the position and size, which Mono keeps only for a window not yet minimized;
-            ' ShowInTaskbar first, as it recreates the window and Mono waits to see that mapped.
-            Me.ShowInTaskbar = False
+            ' After the position and size, which Mono keeps only for a window not yet minimized.
             Me.WindowState = FormWindowState.Minimized
         End If
 
@@ -580,6 +579,9 @@ Public Class frmMain
             Application.DoEvents()
         Loop
         Me.Visible = True
+        ' A window that started in the tray was never minimized on the screen, so Mono raises no
+        ' Resize for its restore and frmMain_Resize does not start tmrView again.
+        Me.tmrView.Enabled = True
     End Sub
 
     Private Sub mnuStampaImmediatamente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStampaImmediatamente.Click

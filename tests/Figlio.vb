@@ -25,10 +25,15 @@ Module Figlio
             Case "stato"
                 ' As Sub Main after the trial check; the form hidden at Load is in no OpenForms.
                 Dim principale As New frmMain
+                ' What a user sees: the X window of the form (its Handle under Mono) not on the
+                ' screen, one column per saved one; after Show a job sent then is listed.
                 Quando(Sub(f)
-                           Console.WriteLine(f.Visible)
+                           Console.WriteLine(String.Join(" ", f.Visible, Comando("xwininfo", "-id " & f.Handle.ToInt64()).Contains("IsViewable"), f.lstJobs.Columns.Count))
                            f.mnuRiprstina.PerformClick()
                            Console.WriteLine(String.Join(" ", f.Left, f.Top, f.Width, f.Height, f.lstJobs.Columns(0).Width, f.chkPauseJob.Checked))
+                           f.chkPauseJob.Checked = False
+                           Pompa(0.3)
+                           Elencati(f, "Dopo")
                            f.Dispose()
                            Environment.Exit(0)
                        End Sub, principale)
@@ -95,7 +100,7 @@ Public Class ProgrammaIntero
         Assert.Equal("", Lancia("chiudi"))
         Assert.False(CodaFerma())
         Assert.Equal("1", GetSetting("PaperSaver.NET", "Config", "PrintDirectly"))
-        Assert.Equal("False" & vbLf & "120 80 900 450 150 True" & vbLf, Lancia("stato"))
+        Assert.Equal("False False 1" & vbLf & "120 80 900 450 150 True" & vbLf, Lancia("stato"))
     End Sub
 
 End Class
