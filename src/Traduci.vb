@@ -69,7 +69,7 @@ Module Traduci
 
             Case "Not Available", "Non disponibile"
                 If Lingua = "ITA" Then Return "Non disponibile"
-                If Lingua = "ENG" Then Return "Not available"
+                If Lingua = "ENG" Then Return "Not Available"
 
             Case "Waiting", "In attesa"
                 If Lingua = "ITA" Then Return "In attesa"
@@ -97,7 +97,7 @@ Module Traduci
 
             Case "Page too Complex", "Pagine troppo complesse"
                 If Lingua = "ITA" Then Return "Pagine troppo complesse"
-                If Lingua = "ENG" Then Return "Page too complex"
+                If Lingua = "ENG" Then Return "Page too Complex"
 
             Case "User Intervention Required", "Intervento utente richiesto"
                 If Lingua = "ITA" Then Return "Intervento utente richiesto"
@@ -105,11 +105,11 @@ Module Traduci
 
             Case "Out of Memory", "Memoria piena"
                 If Lingua = "ITA" Then Return "Memoria piena"
-                If Lingua = "ENG" Then Return "Out of memory"
+                If Lingua = "ENG" Then Return "Out of Memory"
 
             Case "Door Open", "Cassetto aperto"
                 If Lingua = "ITA" Then Return "Cassetto aperto"
-                If Lingua = "ENG" Then Return "Door open"
+                If Lingua = "ENG" Then Return "Door Open"
 
             Case "Unable to connect", "Impossibile connettersi"
                 If Lingua = "ITA" Then Return "Impossibile connettersi"

@@ -542,6 +542,12 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Every close, not only the tray's, leaves the printer running; a printer that is gone
+        ' does not stop the close.
+        Try
+            Stampante.ControlResume()
+        Catch ex As Exception
+        End Try
         'Salviamo informazioni
         Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left", Setting:=CStr(Me.Left))
         Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top", Setting:=CStr(Me.Top))
@@ -599,7 +605,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuSospendi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSospendi.Click
-        Dim PrinterJob As New CPrinterJobs
+        Dim PrinterJob As CPrinterJobs = Stampante.Jobs
         Dim Item As ListViewItem
         For Each Item In Me.lstJobs.SelectedItems
             ' Remove fails on a missing key, so each removal is wrapped. With the ID in neither

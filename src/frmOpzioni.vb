@@ -69,6 +69,7 @@ Public Class frmOpzioni
 
         ' GetValue returns "" when the Run entry is absent, which leaves the checkbox unticked.
         retValue = subKey.GetValue("PaperSaver.NET", "") '=="" se non esiste
+        subKey.Close()
 
         If retValue <> "" Then
             Me.chkLanciaAvvio.Checked = True
@@ -138,6 +139,7 @@ Public Class frmOpzioni
             baseRegistryKey = Microsoft.Win32.Registry.LocalMachine
             subKey = baseRegistryKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             subKey.SetValue("PaperSaver.NET", Application.ExecutablePath)
+            subKey.Close()
 
         Else
             Dim baseRegistryKey As Microsoft.Win32.RegistryKey
@@ -151,6 +153,7 @@ Public Class frmOpzioni
                 subKey.DeleteValue("PaperSaver.NET")
             Catch ex As Exception
             End Try
+            subKey.Close()
         End If
 
         If Me.chkLanciaRidotto.Checked Then

@@ -77,18 +77,13 @@ Namespace PrnCommand
         End Function
     End Class
 
-    ''' <summary>The not-finished jobs of one queue or of all queues, in CUPS order, and job control.</summary>
+    ''' <summary>The not-finished jobs of one queue, in CUPS order, and job control.</summary>
     Public Class CPrinterJobs
         Implements IEnumerable(Of CPrinterJobInfo)
 
         ' Read from CUPS on first use, so that a control call alone sends no Get-Jobs.
         Private ReadOnly _printerUri As String
         Private _jobs As List(Of CPrinterJobInfo)
-
-        ''' <summary>The jobs of all queues.</summary>
-        Public Sub New()
-            _printerUri = "ipp://localhost/"
-        End Sub
 
         ''' <summary>The jobs of one queue; none when the name is empty.</summary>
         Public Sub New(ByVal printerName As String)

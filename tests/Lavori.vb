@@ -257,7 +257,9 @@ Public Class Lavori
                        Assert.Equal(FormWindowState.Normal, f.WindowState)
                        Assert.True(f.tmrView.Enabled)
                        Assert.NotNull(Riga(f, a))
+                       ' Closed as the window manager closes it, not through the tray's Close.
                        f.Close()
+                       Assert.False(CodaFerma())
                    End Sub)
     End Sub
 
