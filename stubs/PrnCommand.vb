@@ -139,15 +139,10 @@ Namespace PrnCommand
             Dim request = Cups.NewRequest(Cups.GetJobs, "printer-uri", _printerUri)
             Cups.ippAddString(request, Cups.TagOperation, Cups.TagKeyword, "which-jobs", Nothing, "not-completed")
             Cups.ippAddString(request, Cups.TagOperation, Cups.TagKeyword, "requested-attributes", Nothing, "all")
-            ' Position counts within each job's own queue, in the order CUPS returns the jobs.
-            Dim positions As New Dictionary(Of String, Integer)
+            ' Position counts in the order CUPS returns the queue's jobs.
+            Dim position As Integer = 0
             For Each job In Cups.Send(request, "/")
-                Dim uri = Cups.Str(job, "job-printer-uri")
-                Dim queue = uri.Substring(uri.LastIndexOf("/"c) + 1)
-                Dim position As Integer
-                positions.TryGetValue(queue, position)
                 position += 1
-                positions(queue) = position
                 lista.Add(New CPrinterJobInfo(job, position))
             Next
             _jobs = lista
