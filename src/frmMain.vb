@@ -18,7 +18,7 @@ Public Class frmMain
     ''' <summary>
     ''' Re-entry guard for tmrPause_Tick.
     ''' </summary>
-    Dim NonUscire As Boolean
+    Dim TickInCorso As Boolean
 
     ''' <summary>
     ''' Minutes after submission before a job is cancelled; 0 disables.
@@ -49,12 +49,12 @@ Public Class frmMain
     ''' expiry, then pruning of both lists.
     ''' </summary>
     Private Sub tmrPause_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPause.Tick
-        If NonUscire = True Then Exit Sub
+        If TickInCorso = True Then Exit Sub
 
         ' Set before any work and cleared in Finally. Finally also runs after the early Exit Sub
         ' and after the error MsgBox, so a tick that fires while an earlier one is still inside a
         ' modal message box returns at once instead of running the queue pass twice.
-        NonUscire = True
+        TickInCorso = True
         Try
             'Rifermo o faccio partire la stampante
             If Me.chkPauseJob.Checked = True Then
@@ -73,7 +73,7 @@ Public Class frmMain
                 Stampante.DeviceName
 
             ' With an empty queue no listed job is left, so both lists are emptied and the next
-            ' tick pauses the printer again; Finally still clears NonUscire.
+            ' tick pauses the printer again; Finally still clears TickInCorso.
             If Stampante.Jobs.Count = 0 Then
                 DaStampare.Clear()
                 DaEliminare.Clear()
@@ -82,12 +82,11 @@ Public Class frmMain
 
             Dim i As Integer
             Dim J As CPrinterJobInfo
-            Dim inizio As Integer = 0
-            Dim fine As Integer
-            Dim IsTraStampare As Boolean
-            Dim IsTraStampare_index As Integer
-            Dim IsDaEliminare_index As Integer
-            Dim IsTraEliminare As Boolean
+            Dim n As Integer
+            Dim boolTogliDaStampare As Boolean
+            Dim IDDaStampare As Integer
+            Dim IDDaEliminare As Integer
+            Dim boolTogliDaEliminare As Boolean
             Dim tempo As DateTime
 
             'Incremento l'array
@@ -112,14 +111,14 @@ Public Class frmMain
                 i += 1
             Next
 
-            For fine = inizio To UBound(arrID)
+            For n = 0 To UBound(arrID)
                 'Mettiamo in Pausa lavori sconosciuti
                 If Me.chkPauseJob.Checked = False Then
                     ' A job that is running and in neither list is new, so it is paused. This is
                     ' why every print and delete command adds the ID to a list before resuming or
                     ' cancelling; otherwise the next tick would pause the job again.
-                    If arrPaused(fine) = False And CheckDaStampare(CStr(arrID(fine))) = False And CheckDaEliminare(CStr(arrID(fine))) = False Then
-                        Stampante.Jobs.ControlPause(arrID(fine))
+                    If arrPaused(n) = False And CheckDaStampare(CStr(arrID(n))) = False And CheckDaEliminare(CStr(arrID(n))) = False Then
+                        Stampante.Jobs.ControlPause(arrID(n))
                     End If
                 End If
 
@@ -128,44 +127,44 @@ Public Class frmMain
                     ' Expiry is submission time plus Timing minutes: submitted at 10:00 with
                     ' Timing 15 gives 10:15, and from then on each tick cancels the job. A Timing
                     ' of 0 turns expiry off. Jobs in DaStampare expire too.
-                    tempo = arrSubmitted(fine).AddMinutes(Me.Timing)
+                    tempo = arrSubmitted(n).AddMinutes(Me.Timing)
                     If Now >= tempo Then
-                        Stampante.Jobs.ControlCancel(arrID(fine))
+                        Stampante.Jobs.ControlCancel(arrID(n))
                         ' The ID joins DaEliminare so later ticks do not pause the job before it
                         ' leaves the queue. The check keeps Add from failing on a duplicate key.
-                        If CheckDaEliminare(CStr(arrID(fine))) = False Then
-                            Call DaEliminare.Add(arrID(fine), CStr(arrID(fine)))
+                        If CheckDaEliminare(CStr(arrID(n))) = False Then
+                            Call DaEliminare.Add(arrID(n), CStr(arrID(n)))
                         End If
                     End If
                 End If
             Next
 
             'Check program
-            For Each IsTraStampare_index In DaStampare
-                IsTraStampare = True
-                For Each IsDaEliminare_index In arrID
-                    If IsDaEliminare_index = IsTraStampare_index Then
-                        IsTraStampare = False
+            For Each IDDaStampare In DaStampare
+                boolTogliDaStampare = True
+                For Each i In arrID
+                    If i = IDDaStampare Then
+                        boolTogliDaStampare = False
                     End If
                 Next
-                If IsTraStampare = True Then
+                If boolTogliDaStampare = True Then
                     'Remove item
-                    DaStampare.Remove(CStr(IsTraStampare_index))
+                    DaStampare.Remove(CStr(IDDaStampare))
                 End If
             Next
 
             ' Same pruning for DaEliminare, so it holds only jobs still waiting to leave the
             ' queue.
-            For Each IsDaEliminare_index In DaEliminare
-                IsTraEliminare = True
+            For Each IDDaEliminare In DaEliminare
+                boolTogliDaEliminare = True
                 For Each i In arrID
-                    If i = IsDaEliminare_index Then
-                        IsTraEliminare = False
+                    If i = IDDaEliminare Then
+                        boolTogliDaEliminare = False
                     End If
                 Next
-                If IsTraEliminare = True Then
+                If boolTogliDaEliminare = True Then
                     'Remove item
-                    DaEliminare.Remove(CStr(IsDaEliminare_index))
+                    DaEliminare.Remove(CStr(IDDaEliminare))
                 End If
             Next
 
@@ -175,7 +174,7 @@ Public Class frmMain
             MsgBox(ex.Message, MsgBoxStyle.Critical, Lingua.s54)
             tmrPause.Enabled = False
         Finally
-            NonUscire = False
+            TickInCorso = False
         End Try
 
     End Sub
