@@ -210,7 +210,7 @@ Module Traduci
         f.lklPropStampante.Text = Lingua.s12
         f.lblStatoStampD.Text = Lingua.s6
         f.lblQuequeD.Text = Lingua.s7
-        f.chkPauseJob.Text = Lingua.s13
+        f.chkStampaImmediatamente.Text = Lingua.s13
         f.XPlklOpzioni.Text = Lingua.s32
         f.XpTBAzioni.HeaderText = Lingua.s31
         f.XPTBOpzioni.HeaderText = Lingua.s5
@@ -228,7 +228,7 @@ Module Traduci
         f.XPlklOpzioni.Text = Lingua.s32
         f.lklPropStampante.Text = Lingua.s12
         f.lblNomeStampante.Text = Lingua.s42
-        f.chkPauseJob.Text = Lingua.s13
+        f.chkStampaImmediatamente.Text = Lingua.s13
         f.lblQueque.Text = Lingua.s7
         f.lblStatoStampD.Text = Lingua.s6
         f.XPlklEliminaALL.Text = Lingua.s11

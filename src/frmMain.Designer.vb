@@ -24,7 +24,7 @@ Partial Class frmMain
     Friend WithEvents mnuRiprstina As System.Windows.Forms.MenuItem
     Friend WithEvents npMain As PureComponents.NicePanel.NicePanel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents chkPauseJob As System.Windows.Forms.CheckBox
+    Friend WithEvents chkStampaImmediatamente As System.Windows.Forms.CheckBox
     Friend WithEvents lblQueque As System.Windows.Forms.Label
     Friend WithEvents lblStatoStamp As System.Windows.Forms.Label
     Friend WithEvents lblQuequeD As System.Windows.Forms.Label
@@ -101,7 +101,7 @@ Partial Class frmMain
         Me.lklPropStampante = New SteepValley.Windows.Forms.XPLinkedLabelIcon
         Me.XpLine1 = New SteepValley.Windows.Forms.XPLine
         Me.lblNomeStampante = New System.Windows.Forms.Label
-        Me.chkPauseJob = New System.Windows.Forms.CheckBox
+        Me.chkStampaImmediatamente = New System.Windows.Forms.CheckBox
         Me.lblQueque = New System.Windows.Forms.Label
         Me.lblStatoStamp = New System.Windows.Forms.Label
         Me.lblQuequeD = New System.Windows.Forms.Label
@@ -378,7 +378,7 @@ Partial Class frmMain
         Me.XpTBInfo.Controls.Add(Me.lklPropStampante)
         Me.XpTBInfo.Controls.Add(Me.XpLine1)
         Me.XpTBInfo.Controls.Add(Me.lblNomeStampante)
-        Me.XpTBInfo.Controls.Add(Me.chkPauseJob)
+        Me.XpTBInfo.Controls.Add(Me.chkStampaImmediatamente)
         Me.XpTBInfo.Controls.Add(Me.lblQueque)
         Me.XpTBInfo.Controls.Add(Me.lblStatoStamp)
         Me.XpTBInfo.Controls.Add(Me.lblQuequeD)
@@ -443,16 +443,16 @@ Partial Class frmMain
         Me.lblNomeStampante.Text = "Wait..."
         Me.lblNomeStampante.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'chkPauseJob
+        'chkStampaImmediatamente
         '
-        Me.chkPauseJob.BackColor = System.Drawing.Color.Transparent
-        Me.chkPauseJob.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkPauseJob.ForeColor = System.Drawing.Color.Black
-        Me.chkPauseJob.Location = New System.Drawing.Point(7, 140)
-        Me.chkPauseJob.Name = "chkPauseJob"
-        Me.chkPauseJob.Size = New System.Drawing.Size(149, 16)
-        Me.chkPauseJob.TabIndex = 1
-        Me.chkPauseJob.Text = "Stampa immediatamente"
+        Me.chkStampaImmediatamente.BackColor = System.Drawing.Color.Transparent
+        Me.chkStampaImmediatamente.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkStampaImmediatamente.ForeColor = System.Drawing.Color.Black
+        Me.chkStampaImmediatamente.Location = New System.Drawing.Point(7, 140)
+        Me.chkStampaImmediatamente.Name = "chkStampaImmediatamente"
+        Me.chkStampaImmediatamente.Size = New System.Drawing.Size(149, 16)
+        Me.chkStampaImmediatamente.TabIndex = 1
+        Me.chkStampaImmediatamente.Text = "Stampa immediatamente"
         '
         'lblQueque
         '

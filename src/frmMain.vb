@@ -57,7 +57,7 @@ Public Class frmMain
         TickInCorso = True
         Try
             'Rifermo o faccio partire la stampante
-            If Me.chkPauseJob.Checked = True Then
+            If Me.chkStampaImmediatamente.Checked = True Then
                 Stampante.ControlResume()
             Else
                 If DaStampare.Count = 0 Then
@@ -113,7 +113,7 @@ Public Class frmMain
 
             For n = 0 To UBound(arrID)
                 'Mettiamo in Pausa lavori sconosciuti
-                If Me.chkPauseJob.Checked = False Then
+                If Me.chkStampaImmediatamente.Checked = False Then
                     ' A job that is running and in neither list is new, so it is paused. This is
                     ' why every print and delete command adds the ID to a list before resuming or
                     ' cancelling; otherwise the next tick would pause the job again.
@@ -510,9 +510,9 @@ Public Class frmMain
 
         'StartUp - CheckBox
         If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Default:=CStr(0))) = 1 Then
-            Me.chkPauseJob.Checked = True
+            Me.chkStampaImmediatamente.Checked = True
         Else
-            Me.chkPauseJob.Checked = False
+            Me.chkStampaImmediatamente.Checked = False
         End If
 
         'Carichiamo testi
@@ -557,7 +557,7 @@ Public Class frmMain
             ' Widths go under the same WHI keys that Load reads.
             Call SaveSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="WHI" & Traduci.Trad(c.Text, Lang), Setting:=CStr(c.Width))
         Next
-        If chkPauseJob.Checked = True Then
+        If chkStampaImmediatamente.Checked = True Then
             Call SaveSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Setting:=CStr(1))
         Else
             Call SaveSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Setting:=CStr(0))
@@ -590,9 +590,9 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuStampaImmediatamente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStampaImmediatamente.Click
-        ' The menu item and chkPauseJob hold the same state; the tick reads only the checkbox.
+        ' The menu item and chkStampaImmediatamente hold the same state; the tick reads only the checkbox.
         Me.mnuStampaImmediatamente.Checked = Not mnuStampaImmediatamente.Checked
-        Me.chkPauseJob.Checked = Me.mnuStampaImmediatamente.Checked
+        Me.chkStampaImmediatamente.Checked = Me.mnuStampaImmediatamente.Checked
     End Sub
 
     Private Sub mnuStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStampa.Click
@@ -678,7 +678,7 @@ Public Class frmMain
 
     Private Sub ctxICO_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxICO.Popup
         'Aggiorniamo menu
-        Me.mnuStampaImmediatamente.Checked = Me.chkPauseJob.Checked
+        Me.mnuStampaImmediatamente.Checked = Me.chkStampaImmediatamente.Checked
     End Sub
 
 #End Region

@@ -18,7 +18,7 @@ Module Figlio
                            f.Width = 900
                            f.Height = 450
                            f.lstJobs.Columns(0).Width = 150
-                           f.chkPauseJob.Checked = True
+                           f.chkStampaImmediatamente.Checked = True
                            SaveSetting("PaperSaver.NET", "Config", "RunMinimized", "1")
                            f.mnuChiudi.PerformClick()
                        End Sub)
@@ -30,8 +30,8 @@ Module Figlio
                 Quando(Sub(f)
                            Console.WriteLine(String.Join(" ", f.Visible, Comando("xwininfo", "-id " & f.Handle.ToInt64()).Contains("IsViewable"), f.lstJobs.Columns.Count))
                            f.mnuRiprstina.PerformClick()
-                           Console.WriteLine(String.Join(" ", f.Left, f.Top, f.Width, f.Height, f.lstJobs.Columns(0).Width, f.chkPauseJob.Checked))
-                           f.chkPauseJob.Checked = False
+                           Console.WriteLine(String.Join(" ", f.Left, f.Top, f.Width, f.Height, f.lstJobs.Columns(0).Width, f.chkStampaImmediatamente.Checked))
+                           f.chkStampaImmediatamente.Checked = False
                            Pompa(0.3)
                            Elencati(f, "Dopo")
                            f.Dispose()

@@ -137,7 +137,7 @@ Public Class Lavori
                        Azzera()
                        Dim f As frmMain = ApriMain("Document")
                        f.mnuStampaImmediatamente.PerformClick()
-                       Assert.True(f.chkPauseJob.Checked)
+                       Assert.True(f.chkStampaImmediatamente.Checked)
                        Pompa(0.3)
                        Dim a As Integer = Invia("A")
                        Pompa(1)
@@ -146,7 +146,7 @@ Public Class Lavori
                        f.Close()
                        Assert.Equal("1", GetSetting("PaperSaver.NET", "Config", "PrintDirectly"))
                        f = ApriMain("Document")
-                       Assert.True(f.chkPauseJob.Checked)
+                       Assert.True(f.chkStampaImmediatamente.Checked)
                        f.Close()
                    End Sub)
     End Sub
