@@ -16,11 +16,11 @@ Partial Class frmOpzioni
 
     Friend WithEvents lblStampanteMonitorare As System.Windows.Forms.Label
     Friend WithEvents lblTimerDeleteJobs As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblMinuti As System.Windows.Forms.Label
     Friend WithEvents lblLanciaAvvio As System.Windows.Forms.Label
     Friend WithEvents lblLingue As System.Windows.Forms.Label
     Friend WithEvents lblColonne As System.Windows.Forms.Label
-    Friend WithEvents cmbAnnulla As System.Windows.Forms.Button
+    Friend WithEvents cmdAnnulla As System.Windows.Forms.Button
     Friend WithEvents cmdOK As System.Windows.Forms.Button
     Friend WithEvents chklColonne As System.Windows.Forms.CheckedListBox
     Friend WithEvents cbxLingue As System.Windows.Forms.ComboBox
@@ -29,7 +29,7 @@ Partial Class frmOpzioni
     Friend WithEvents nudEliminaDopo As System.Windows.Forms.NumericUpDown
     Friend WithEvents npOpzioni As PureComponents.NicePanel.NicePanel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblLanciaRidotto As System.Windows.Forms.Label
     Friend WithEvents chkLanciaRidotto As System.Windows.Forms.CheckBox
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -53,18 +53,18 @@ Partial Class frmOpzioni
         Me.lblLanciaAvvio = New System.Windows.Forms.Label
         Me.lblLingue = New System.Windows.Forms.Label
         Me.lblColonne = New System.Windows.Forms.Label
-        Me.cmbAnnulla = New System.Windows.Forms.Button
+        Me.cmdAnnulla = New System.Windows.Forms.Button
         Me.cmdOK = New System.Windows.Forms.Button
         Me.chklColonne = New System.Windows.Forms.CheckedListBox
         Me.cbxLingue = New System.Windows.Forms.ComboBox
-        Me.Label1 = New System.Windows.Forms.Label
+        Me.lblMinuti = New System.Windows.Forms.Label
         Me.nudEliminaDopo = New System.Windows.Forms.NumericUpDown
         Me.cbxStampanti = New System.Windows.Forms.ComboBox
         Me.chkLanciaAvvio = New System.Windows.Forms.CheckBox
         Me.npOpzioni = New PureComponents.NicePanel.NicePanel
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.chkLanciaRidotto = New System.Windows.Forms.CheckBox
-        Me.Label2 = New System.Windows.Forms.Label
+        Me.lblLanciaRidotto = New System.Windows.Forms.Label
         CType(Me.nudEliminaDopo, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.npOpzioni.SuspendLayout()
         Me.Panel1.SuspendLayout()
@@ -120,13 +120,13 @@ Partial Class frmOpzioni
         Me.lblColonne.TabIndex = 10
         Me.lblColonne.Text = "Colonne visualizzate"
         '
-        'cmbAnnulla
+        'cmdAnnulla
         '
-        Me.cmbAnnulla.Location = New System.Drawing.Point(47, 287)
-        Me.cmbAnnulla.Name = "cmbAnnulla"
-        Me.cmbAnnulla.Size = New System.Drawing.Size(93, 23)
-        Me.cmbAnnulla.TabIndex = 6
-        Me.cmbAnnulla.Text = "Annulla"
+        Me.cmdAnnulla.Location = New System.Drawing.Point(47, 287)
+        Me.cmdAnnulla.Name = "cmdAnnulla"
+        Me.cmdAnnulla.Size = New System.Drawing.Size(93, 23)
+        Me.cmdAnnulla.TabIndex = 6
+        Me.cmdAnnulla.Text = "Annulla"
         '
         'cmdOK
         '
@@ -157,16 +157,16 @@ Partial Class frmOpzioni
         Me.cbxLingue.Size = New System.Drawing.Size(124, 21)
         Me.cbxLingue.TabIndex = 4
         '
-        'Label1
+        'lblMinuti
         '
-        Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.Black
-        Me.Label1.Location = New System.Drawing.Point(188, 36)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(136, 16)
-        Me.Label1.TabIndex = 5
-        Me.Label1.Text = "minuti (0=Non eliminare)"
+        Me.lblMinuti.BackColor = System.Drawing.Color.Transparent
+        Me.lblMinuti.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMinuti.ForeColor = System.Drawing.Color.Black
+        Me.lblMinuti.Location = New System.Drawing.Point(188, 36)
+        Me.lblMinuti.Name = "lblMinuti"
+        Me.lblMinuti.Size = New System.Drawing.Size(136, 16)
+        Me.lblMinuti.TabIndex = 5
+        Me.lblMinuti.Text = "minuti (0=Non eliminare)"
         '
         'nudEliminaDopo
         '
@@ -272,17 +272,17 @@ Partial Class frmOpzioni
         Me.Panel1.AutoScroll = True
         Me.Panel1.BackColor = System.Drawing.Color.Transparent
         Me.Panel1.Controls.Add(Me.chkLanciaRidotto)
-        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.lblLanciaRidotto)
         Me.Panel1.Controls.Add(Me.cmdOK)
         Me.Panel1.Controls.Add(Me.lblStampanteMonitorare)
         Me.Panel1.Controls.Add(Me.chkLanciaAvvio)
         Me.Panel1.Controls.Add(Me.cbxStampanti)
         Me.Panel1.Controls.Add(Me.nudEliminaDopo)
-        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.lblMinuti)
         Me.Panel1.Controls.Add(Me.lblTimerDeleteJobs)
         Me.Panel1.Controls.Add(Me.chklColonne)
         Me.Panel1.Controls.Add(Me.cbxLingue)
-        Me.Panel1.Controls.Add(Me.cmbAnnulla)
+        Me.Panel1.Controls.Add(Me.cmdAnnulla)
         Me.Panel1.Controls.Add(Me.lblColonne)
         Me.Panel1.Controls.Add(Me.lblLingue)
         Me.Panel1.Controls.Add(Me.lblLanciaAvvio)
@@ -303,15 +303,15 @@ Partial Class frmOpzioni
         Me.chkLanciaRidotto.Size = New System.Drawing.Size(87, 24)
         Me.chkLanciaRidotto.TabIndex = 3
         '
-        'Label2
+        'lblLanciaRidotto
         '
-        Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(8, 81)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(132, 16)
-        Me.Label2.TabIndex = 14
-        Me.Label2.Text = "Avvia ridotto a icona"
+        Me.lblLanciaRidotto.BackColor = System.Drawing.Color.Transparent
+        Me.lblLanciaRidotto.ForeColor = System.Drawing.Color.Black
+        Me.lblLanciaRidotto.Location = New System.Drawing.Point(8, 81)
+        Me.lblLanciaRidotto.Name = "lblLanciaRidotto"
+        Me.lblLanciaRidotto.Size = New System.Drawing.Size(132, 16)
+        Me.lblLanciaRidotto.TabIndex = 14
+        Me.lblLanciaRidotto.Text = "Avvia ridotto a icona"
         '
         'frmOpzioni
         '

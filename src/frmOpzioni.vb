@@ -21,15 +21,15 @@ Public Class frmOpzioni
         Me.lblLanciaAvvio.Text = Generale.Lingua.s19
         Me.lblLingue.Text = Generale.Lingua.s21
         Me.lblColonne.Text = Generale.Lingua.s22
-        Me.cmbAnnulla.Text = Generale.Lingua.s23
+        Me.cmdAnnulla.Text = Generale.Lingua.s23
         Me.cmdOK.Text = "OK"
         ' Index 0 is English and 1 is Italian, matching SelectedIndex at load and save.
         Me.cbxLingue.Items.Item(0) = Generale.Lingua.s24
         Me.cbxLingue.Items.Item(1) = Generale.Lingua.s25
-        Me.Label1.Text = Generale.Lingua.s18
+        Me.lblMinuti.Text = Generale.Lingua.s18
         Me.npOpzioni.FooterText = Generale.Lingua.s26
         Me.npOpzioni.HeaderText = Generale.Lingua.s5
-        Me.Label2.Text = Generale.Lingua.s20
+        Me.lblLanciaRidotto.Text = Generale.Lingua.s20
 
         ' The view timer stays stopped while this dialog is open. The Closing handler restarts it
         ' on both OK and Cancel.
@@ -212,7 +212,7 @@ Public Class frmOpzioni
         Me.Close()
     End Sub
 
-    Private Sub cmbAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAnnulla.Click
+    Private Sub cmdAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnnulla.Click
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub

@@ -225,7 +225,7 @@ Module Supporto
                    If o Is Nothing Then Return False
                    imposta(o)
                    ' Clicked after this tick, since OK may open a message box of its own.
-                   o.BeginInvoke(New Action(Sub() If pulsante = "OK" Then o.cmdOK.PerformClick() Else o.cmbAnnulla.PerformClick()))
+                   o.BeginInvoke(New Action(Sub() If pulsante = "OK" Then o.cmdOK.PerformClick() Else o.cmdAnnulla.PerformClick()))
                    Return True
                End Function
     End Function
