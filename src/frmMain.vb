@@ -39,7 +39,7 @@ Public Class frmMain
         InitializeComponent()
         ' False when RunMinimized is 1, set before the window exists: under Mono a change once it
         ' exists recreates the window and raises Load again.
-        Me.ShowInTaskbar = CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:=CStr(0))) <> 1
+        Me.ShowInTaskbar = GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:="0") <> 1
     End Sub
 
 #Region "Gestione Stampa"
@@ -69,7 +69,7 @@ Public Class frmMain
 
             'Aggiorno la traybar
             nico.Text = "PaperSaver.NET" & vbCrLf & _
-                CStr(Stampante.Jobs.Count) & Lingua.s53 & vbCrLf & _
+                Stampante.Jobs.Count & Lingua.s53 & vbCrLf & _
                 Stampante.DeviceName
 
             ' With an empty queue no listed job is left, so both lists are emptied and the next
@@ -253,7 +253,7 @@ Public Class frmMain
                         Dim i As Short
                         ' Relies on each row holding one subitem per column after the first, in
                         ' column order, as the add pass below builds them.
-                        For i = 1 To CShort(Me.lstJobs.Columns.Count - 1)
+                        For i = 1 To Me.lstJobs.Columns.Count - 1
                             Select Case Traduci.Trad(Me.lstJobs.Columns(i).Text, Lang)
                                 Case Traduci.Trad("Document", Lang)
                                     ListItem.SubItems.Item(i).Text = Job.Document
@@ -343,7 +343,7 @@ Public Class frmMain
                     End Select
 
                     Dim i As Short
-                    For i = 1 To CShort(Me.lstJobs.Columns.Count - 1)
+                    For i = 1 To Me.lstJobs.Columns.Count - 1
                         Select Case Traduci.Trad(Me.lstJobs.Columns(i).Text, Lang)
                             Case Traduci.Trad("Document", Lang)
                                 Item.SubItems.Add(J.Document)
@@ -404,7 +404,7 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Carichiamo informazioni
-        Me.Timing = CShort(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="Timing", Default:=CStr(0)))
+        Me.Timing = GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="Timing", Default:="0")
 
         'Carichiamo Lingua
         Select Case Lang
@@ -418,30 +418,30 @@ Public Class frmMain
         Call Traduci.TradAPP(Me)
 
         'Carichiamo le impostazioni del Form
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left", Default:=CStr(999999))) <> 999999 Then
-            Me.Left = CInt(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left"))
+        If GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left", Default:="999999") <> 999999 Then
+            Me.Left = GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left")
         Else
             Me.Left = 10
         End If
 
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top", Default:=CStr(999999))) <> 999999 Then
-            Me.Top = CInt(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top"))
+        If GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top", Default:="999999") <> 999999 Then
+            Me.Top = GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top")
         Else
             Me.Top = 10
         End If
 
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Height", Default:=CStr(999999))) <> 999999 Then
-            Me.Height = CInt(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Height"))
+        If GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Height", Default:="999999") <> 999999 Then
+            Me.Height = GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Height")
         End If
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width", Default:=CStr(999999))) <> 999999 Then
-            Me.Width = CInt(GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width"))
+        If GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width", Default:="999999") <> 999999 Then
+            Me.Width = GetSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width")
         Else
             Me.Width = Screen.PrimaryScreen.Bounds.Width - 20
         End If
 
         'Modalità minimizzata
 
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:=CStr(0))) = 1 Then
+        If GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="RunMinimized", Default:="0") = 1 Then
             ' After the position and size, which Mono keeps only for a window not yet minimized.
             Me.WindowState = FormWindowState.Minimized
         End If
@@ -453,16 +453,16 @@ Public Class frmMain
             ' A column is shown when COL plus its translated name holds 1. WHI plus the same name
             ' holds its width, where 9999 means none was saved and 60 is used. The keys depend on
             ' the language, so each language keeps its own column set.
-            If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="COL" & Traduci.Trad(Col, Lang), Default:=CStr(0))) = 1 Then
+            If GetSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="COL" & Traduci.Trad(Col, Lang), Default:="0") = 1 Then
                 NewCol = Me.lstJobs.Columns.Add(CStr(Traduci.Trad(Col, Lang)), 60, HorizontalAlignment.Left)
                 If GetSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="WHI" & Traduci.Trad(Col, Lang), Default:="9999") <> "9999" Then
-                    NewCol.Width = CInt(GetSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="WHI" & Traduci.Trad(Col, Lang)))
+                    NewCol.Width = GetSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="WHI" & Traduci.Trad(Col, Lang))
                 End If
             End If
         Next
 
         'StartUp - Check Stampante
-        Dim CheckStampante As Object = GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="Printer", Default:="")
+        Dim CheckStampante As String = GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="Printer", Default:="")
         Select Case CheckStampante
             Case Is = ""
                 'Nessuna stampante memorizzata
@@ -509,7 +509,7 @@ Public Class frmMain
         End If
 
         'StartUp - CheckBox
-        If CDbl(GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Default:=CStr(0))) = 1 Then
+        If GetSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Default:="0") = 1 Then
             Me.chkStampaImmediatamente.Checked = True
         Else
             Me.chkStampaImmediatamente.Checked = False
@@ -548,19 +548,19 @@ Public Class frmMain
         Catch ex As Exception
         End Try
         'Salviamo informazioni
-        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left", Setting:=CStr(Me.Left))
-        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top", Setting:=CStr(Me.Top))
-        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width", Setting:=CStr(Me.Width))
-        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Height", Setting:=CStr(Me.Height))
+        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Left", Setting:=Me.Left)
+        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Top", Setting:=Me.Top)
+        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Width", Setting:=Me.Width)
+        Call SaveSetting(AppName:="PaperSaver.NET", Section:="Panel", Key:="Height", Setting:=Me.Height)
         Dim c As ColumnHeader
         For Each c In Me.lstJobs.Columns
             ' Widths go under the same WHI keys that Load reads.
-            Call SaveSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="WHI" & Traduci.Trad(c.Text, Lang), Setting:=CStr(c.Width))
+            Call SaveSetting(AppName:="PaperSaver.NET", Section:="Columns", Key:="WHI" & Traduci.Trad(c.Text, Lang), Setting:=c.Width)
         Next
         If chkStampaImmediatamente.Checked = True Then
-            Call SaveSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Setting:=CStr(1))
+            Call SaveSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Setting:="1")
         Else
-            Call SaveSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Setting:=CStr(0))
+            Call SaveSetting(AppName:="PaperSaver.NET", Section:="Config", Key:="PrintDirectly", Setting:="0")
         End If
     End Sub
 

@@ -36,7 +36,7 @@ Public Class frmOpzioni
         Me.frmMain.tmrView.Stop()
 
         Dim s As String
-        Dim STP As Object = GetSetting("PaperSaver.NET", "Config", "Printer", "")
+        Dim STP As String = GetSetting("PaperSaver.NET", "Config", "Printer", "")
         For Each s In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             Me.cbxStampanti.Items.Add(s)
             ' If the saved printer is no longer installed, nothing is selected and OK refuses to
