@@ -604,7 +604,6 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuSospendi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSospendi.Click
-        Dim PrinterJob As CPrinterJobs = Stampante.Jobs
         Dim Item As ListViewItem
         For Each Item In Me.lstJobs.SelectedItems
             ' Remove fails on a missing key, so each removal is wrapped. With the ID in neither
@@ -617,7 +616,7 @@ Public Class frmMain
                 DaEliminare.Remove(CStr(Item.Tag))
             Catch ex As Exception
             End Try
-            PrinterJob.ControlPause(CInt(Item.Tag))
+            Stampante.Jobs.ControlPause(CInt(Item.Tag))
         Next
     End Sub
 
@@ -707,8 +706,7 @@ Public Class frmMain
     End Sub
 
     Public Sub EliminaTutti()
-        Dim msg As MsgBoxResult = MsgBox(Lingua.s51, MsgBoxStyle.OKCancel + MsgBoxStyle.Exclamation, Lingua.s52)
-        If msg = MsgBoxResult.Cancel Then Exit Sub
+        If MsgBox(Lingua.s51, MsgBoxStyle.OKCancel + MsgBoxStyle.Exclamation, Lingua.s52) = MsgBoxResult.Cancel Then Exit Sub
 
         Dim Elemento As ListViewItem
         For Each Elemento In Me.lstJobs.Items
@@ -719,8 +717,7 @@ Public Class frmMain
     End Sub
 
     Public Sub StampaTutti()
-        Dim msg As MsgBoxResult = MsgBox(Lingua.s51, MsgBoxStyle.OKCancel + MsgBoxStyle.Exclamation, Lingua.s52)
-        If msg = MsgBoxResult.Cancel Then Exit Sub
+        If MsgBox(Lingua.s51, MsgBoxStyle.OKCancel + MsgBoxStyle.Exclamation, Lingua.s52) = MsgBoxResult.Cancel Then Exit Sub
 
         Dim Elemento As ListViewItem
         For Each Elemento In Me.lstJobs.Items

@@ -60,12 +60,10 @@ Public Class frmOpzioni
         End If
 
 
-        Dim baseRegistryKey As Microsoft.Win32.RegistryKey
         Dim subKey As Microsoft.Win32.RegistryKey
         Dim retValue As String
 
-        baseRegistryKey = Microsoft.Win32.Registry.LocalMachine
-        subKey = baseRegistryKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", False)
+        subKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", False)
 
         ' GetValue returns "" when the Run entry is absent, which leaves the checkbox unticked.
         retValue = subKey.GetValue("PaperSaver.NET", "") '=="" se non esiste
@@ -89,8 +87,6 @@ Public Class frmOpzioni
     End Function
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Dim rs
-
         If Me.cbxStampanti.Text = "" Then
             MsgBox(Generale.Lingua.s27, MsgBoxStyle.Exclamation, Generale.Lingua.s5)
             Exit Sub
@@ -108,8 +104,7 @@ Public Class frmOpzioni
         ' switch.
         If Generale.NomeStampante <> Me.cbxStampanti.Text Then
             If Generale.Stampante.Jobs.Count > 0 Then
-                rs = MsgBox(Generale.Lingua.s30, MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "PaperSaver.NET")
-                If rs = MsgBoxResult.No Then
+                If MsgBox(Generale.Lingua.s30, MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "PaperSaver.NET") = MsgBoxResult.No Then
                     Exit Sub
                 Else
                     Generale.Stampante.ControlResume()
@@ -133,20 +128,16 @@ Public Class frmOpzioni
         Me.frmMain.Timing = CShort(Me.nudEliminaDopo.Text)
 
         If Me.chkLanciaAvvio.Checked Then
-            Dim baseRegistryKey As Microsoft.Win32.RegistryKey
             Dim subKey As Microsoft.Win32.RegistryKey
 
-            baseRegistryKey = Microsoft.Win32.Registry.LocalMachine
-            subKey = baseRegistryKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            subKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             subKey.SetValue("PaperSaver.NET", Application.ExecutablePath)
             subKey.Close()
 
         Else
-            Dim baseRegistryKey As Microsoft.Win32.RegistryKey
             Dim subKey As Microsoft.Win32.RegistryKey
 
-            baseRegistryKey = Microsoft.Win32.Registry.LocalMachine
-            subKey = baseRegistryKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            subKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' DeleteValue throws when the entry does not exist, so unticking an unregistered
             ' startup is ignored.
             Try
