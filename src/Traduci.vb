@@ -1,8 +1,3 @@
-Imports Microsoft.Win32
-Imports System.Security.Cryptography
-Imports System.Management.ManagementObjectSearcher
-Imports System.Management
-Imports System.Windows.Forms.Form
 Module Traduci
 
     ''' <summary>
